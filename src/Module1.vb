@@ -14,7 +14,7 @@ Module Module1
         Dim cei As Class1.INTERNET_CACHE_ENTRY_INFOA
         Dim retVal As Boolean = False
         ncePtr = Class1.FindFirstUrlCacheGroup(0, 0, IntPtr.Zero, 0, listSize, IntPtr.Zero)
-        If Not ncePtr.Equals(IntPtr.Zero) And ERROR_NO_MORE_ITEMS.Equals(Marshal.GetLastWin32Error) Then Exit Sub     ' ERROR
+        If ncePtr.Equals(IntPtr.Zero) And ERROR_NO_MORE_ITEMS.Equals(Marshal.GetLastWin32Error) Then GoTo Entries     ' no groups
         Do
             ' delete the selected file
             retVal = Class1.DeleteUrlCacheGroup(listSize, CACHEGROUP_FLAG_FLUSHURL_ONDELETE, IntPtr.Zero)
@@ -23,13 +23,15 @@ Module Module1
             End If
         Loop Until Not retVal And _
         (ERROR_NO_MORE_ITEMS.Equals(Marshal.GetLastWin32Error) Or ERROR_FILE_NOT_FOUND.Equals(Marshal.GetLastWin32Error))
+        Class1.FindCloseUrlCache(ncePtr)
+Entries:
         ' Called with no buffer only to learn the needed size, returned in itemCount.
-        ncePtr = Class1.FindFirstUrlCacheEntry(vbNull, IntPtr.Zero, itemCount)
+        ncePtr = Class1.FindFirstUrlCacheEntry(vbNullString, IntPtr.Zero, itemCount)
         ' Error
         If ncePtr.Equals(IntPtr.Zero) And ERROR_NO_MORE_ITEMS.Equals(Marshal.GetLastWin32Error) Then Exit Sub
         bufferSize = itemCount                                                                          ' Assign
         bufferMem = Marshal.AllocHGlobal(bufferSize)                                                    ' allocate the buffer size in memory
-        ncePtr = Class1.FindFirstUrlCacheEntry(vbNull, bufferMem, itemCount)                            ' assign the pointer
+        ncePtr = Class1.FindFirstUrlCacheEntry(vbNullString, bufferMem, itemCount)                      ' assign the pointer
         Do
             cei = Marshal.PtrToStructure(bufferMem, GetType(Class1.INTERNET_CACHE_ENTRY_INFOA))         ' Set class properties
             ' itemCount is in and out: reset it to the buffer size before each call, which
@@ -46,6 +48,7 @@ Module Module1
                 retVal = Class1.FindNextUrlCacheEntry(ncePtr, bufferMem, itemCount)                               ' get next entry
             End If
         Loop
+        Class1.FindCloseUrlCache(ncePtr)
         ' ReAllocHGlobal can move the block, so only the latest bufferMem is freed.
         Marshal.FreeHGlobal(bufferMem)
     End Sub

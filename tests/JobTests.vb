@@ -42,6 +42,13 @@ Public Class JobTests
         Module1.Main()
         Assert.Empty(Directory.GetFileSystemEntries(cache))
 
+        ' Entries that belong to no group, as most do: the group pass must not spin on them.
+        File.WriteAllText(Path.Combine(cache, "e4"), "http://e.example/4")
+        Dim clearing As New Thread(AddressOf Module1.Main) With {.IsBackground = True}
+        clearing.Start()
+        Assert.True(clearing.Join(10000), "Module1.Main did not end")
+        Assert.Empty(Directory.GetFileSystemEntries(cache))
+
         Module1.Main()
         Assert.Empty(Directory.GetFileSystemEntries(cache))
     End Sub

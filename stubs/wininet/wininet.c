@@ -1,5 +1,5 @@
 /*
- * Stand-in for Windows' wininet.dll, which Linux lacks: the six URL cache calls that
+ * Stand-in for Windows' wininet.dll, which Linux lacks: the seven URL cache calls that
  * ComCMS's Module1 makes (Class1.vb), working on a cache on disk. Build it to
  * libwininet.so beside ComCMS.exe or on LD_LIBRARY_PATH, where Mono looks for "wininet.dll".
  *
@@ -13,10 +13,12 @@
 #include <stdio.h>
 #include <stdlib.h>
 #include <string.h>
+#include <strings.h>
 #include <sys/stat.h>
 #include <unistd.h>
 
 #define ERROR_FILE_NOT_FOUND 2
+#define ERROR_INVALID_HANDLE 6
 #define ERROR_INSUFFICIENT_BUFFER 122
 #define ERROR_NO_MORE_ITEMS 259
 #define CACHEGROUP_FLAG_FLUSHURL_ONDELETE 2
@@ -35,8 +37,9 @@ typedef struct {
     uint32_t dwExemptDelta;
 } INTERNET_CACHE_ENTRY_INFOA;
 
-/* A search: the paths (entries) or group folders seen when it began, and the next one. */
-typedef struct { char **items; size_t count, next; } SEARCH;
+/* A search: the paths (entries) or group folders seen when it began, the next one, and
+ * the URL prefix that entries must have (NULL: any). */
+typedef struct { char **items; size_t count, next; char *pattern; } SEARCH;
 
 static const char *cache_dir(void)
 {
@@ -88,6 +91,7 @@ static void free_search(SEARCH *s)
     int error = errno;
     for (size_t i = 0; i < s->count; i++) free(s->items[i]);
     free(s->items);
+    free(s->pattern);
     free(s);
     errno = error;
 }
@@ -111,7 +115,10 @@ static int next_entry(SEARCH *s, INTERNET_CACHE_ENTRY_INFOA *buffer, uint32_t *s
 {
     for (; s->next < s->count; s->next++) {
         char *url = read_url(s->items[s->next]);
-        if (!url) continue;
+        if (!url || (s->pattern && strncasecmp(url, s->pattern, strlen(s->pattern)) != 0)) {
+            free(url);
+            continue;
+        }
         uint32_t needed = sizeof *buffer + strlen(url) + 1;
         if (!buffer || *size < needed) {
             *size = needed;
@@ -158,7 +165,7 @@ void *FindFirstUrlCacheGroup(uint32_t flags, uint32_t filter, void *condition,
 
 int FindNextUrlCacheGroup(void *find, int64_t *group_id, void *reserved)
 {
-    if (!find) return fail(ERROR_NO_MORE_ITEMS);
+    if (!find) return fail(ERROR_INVALID_HANDLE);
     return next_group(find, group_id);
 }
 
@@ -183,11 +190,13 @@ int DeleteUrlCacheGroup(int64_t group_id, uint32_t flags, void *reserved)
     return 1;
 }
 
-/* The search pattern is not used: every entry, in a group or not, is found. */
+/* With no pattern every entry, in a group or not, is found; with one (such as "cookie:"),
+ * only the entries whose URL begins with it. */
 void *FindFirstUrlCacheEntryA(const char *pattern, INTERNET_CACHE_ENTRY_INFOA *buffer,
                               uint32_t *size)
 {
     SEARCH *s = calloc(1, sizeof *s);
+    if (pattern) s->pattern = strdup(pattern);
     collect(s, cache_dir(), 0, 1);
     if (next_entry(s, buffer, size)) return s;
     free_search(s);
@@ -196,7 +205,7 @@ void *FindFirstUrlCacheEntryA(const char *pattern, INTERNET_CACHE_ENTRY_INFOA *b
 
 int FindNextUrlCacheEntryA(void *find, INTERNET_CACHE_ENTRY_INFOA *buffer, uint32_t *size)
 {
-    if (!find) return fail(ERROR_NO_MORE_ITEMS);
+    if (!find) return fail(ERROR_INVALID_HANDLE);
     return next_entry(find, buffer, size);
 }
 
@@ -214,6 +223,14 @@ int DeleteUrlCacheEntryA(const char *url)
     }
     free(entries.items);
     if (!deleted) return fail(ERROR_FILE_NOT_FOUND);
+    errno = 0;
+    return 1;
+}
+
+int FindCloseUrlCache(void *find)
+{
+    if (!find) return fail(ERROR_INVALID_HANDLE);
+    free_search(find);
     errno = 0;
     return 1;
 }
