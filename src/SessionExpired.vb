@@ -3,10 +3,10 @@ Public Class SessionExpired
     Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ConnectDatabase9()
 
-        Dim dblEndTime As Date
+        Dim endTime As Date
 
         ' End time is four seconds from now.
-        dblEndTime = Now.AddMilliseconds(4000)
+        endTime = Now.AddMilliseconds(4000)
 
         Do
 
@@ -16,7 +16,7 @@ Public Class SessionExpired
             'Add this to show the loading interface
             loading.Show()
 
-        Loop While Now <= dblEndTime
+        Loop While Now <= endTime
 
         ' hide loading screen
         loading.Hide()
